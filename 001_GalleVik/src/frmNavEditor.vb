@@ -1,0 +1,256 @@
+Imports System
+Imports System.Windows
+Imports System.Windows.Forms
+Imports System.Drawing.Printing
+
+Public Class frmNavEditor
+    Private myNavPad As GalleVik
+    ''' <summary>
+    ''' Search settings persist between searches, so the Find dialog reopens with the last values.
+    ''' </summary>
+    Private strSearchString As String
+    Private blMatchCase As Boolean
+    Private blMatchWholeWord As Boolean
+    Private blReverse As Boolean
+
+    Public Sub New(ByVal pNavPad As GalleVik)
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        myNavPad = pNavPad
+
+        'Add any initialization after the InitializeComponent() call
+        txtTextbox.Text = pNavPad.Text.ToString()
+        btnOK.Text = myNavPad.OKButtonText
+        btnCancel.Text = myNavPad.CancelButtonText
+        txtTextbox.Font = myNavPad.Font
+        txtTextbox.ReadOnly = myNavPad.ReadonlyPane
+        Me.Menu = mnuMain
+    End Sub
+
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        If myNavPad.TextChanged Then
+            myNavPad.Text = txtTextbox.Text
+        Else
+            ' With no edits the form reports Cancel, so the caller sees no change even though the
+            ' OK button was clicked.
+            Me.DialogResult = Windows.Forms.DialogResult.Cancel
+        End If
+
+        ' Close still raises FormClosing, which prompts while TextChanged is set.
+        Me.Close()
+    End Sub
+
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        Me.Close()
+    End Sub
+
+    Private Sub frmNavEditor_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        If myNavPad.TextChanged Then
+            ' Ask user if they want to save changes
+            Dim rc As DialogResult = MessageBox.Show(myNavPad.ChangedWarningText, _
+            myNavPad.ChangedWarningTitleText, _
+            MessageBoxButtons.YesNo, _
+            MessageBoxIcon.Warning, _
+            MessageBoxDefaultButton.Button2)
+
+            ' Button2 (No) is the default, so pressing Enter keeps the form open.
+            If rc = Windows.Forms.DialogResult.No Then
+                ' Cancel exit
+                e.Cancel = True
+            End If
+        End If
+    End Sub
+
+
+    Private Sub mnuFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFind.Click
+        Dim pitfrmSearch As New frmNavEditerSearch
+        pitfrmSearch.SearchString = strSearchString
+        pitfrmSearch.MatchWholeWord = blMatchWholeWord
+        pitfrmSearch.MatchCase = blMatchCase
+        pitfrmSearch.Reverse = blReverse
+        pitfrmSearch.ShowDialog()
+        If pitfrmSearch.DialogResult = Windows.Forms.DialogResult.OK Then
+            strSearchString = pitfrmSearch.SearchString
+            blMatchCase = pitfrmSearch.MatchCase
+            blMatchWholeWord = pitfrmSearch.MatchWholeWord
+            blReverse = pitfrmSearch.Reverse
+        End If
+        ' This runs even when the dialog is cancelled, so it searches again with the settings kept
+        ' from the last search.
+        FindNext(txtTextbox.SelectionStart)
+    End Sub
+
+    ''' <summary>
+    ''' Bit values match RichTextBoxFinds: 2 WholeWord, 4 MatchCase, 16 Reverse. They are summed
+    ''' into one flag set, so WholeWord plus Reverse gives 18.
+    ''' </summary>
+    Public Function FindNext(ByVal pintFrom As String) As Boolean
+        Dim intOptions As Integer = 0
+        If blMatchWholeWord Then
+            intOptions += 2
+        End If
+        If blMatchCase Then
+            intOptions += 4
+        End If
+        If blReverse Then
+            intOptions += 16
+        End If
+        ' An empty search string skips the search, and the selection stays as it is.
+        If strSearchString <> "" Then
+            ' Clamp the start to the text length, because Find throws when the start is past the
+            ' end. Example: from 120 in a 100-character text becomes 100.
+            Dim intFrom As Integer = Math.Min(CInt(pintFrom), Len(txtTextbox.Text))
+            txtTextbox.Find(strSearchString, intFrom, Len(txtTextbox.Text), intOptions)
+        End If
+    End Function
+
+    Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
+        ' Start one past the caret so a repeated Find Next moves beyond the match already
+        ' selected.
+        FindNext(txtTextbox.SelectionStart + 1)
+    End Sub
+
+    Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
+        If pdPrintDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            pdPrindDocument.Print()
+        End If
+    End Sub
+
+    Private Sub mnuPrintPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintPreview.Click
+        ' Any exception from the preview is shown as a message and goes no further.
+        Try
+            ppPrintPreviewDialog.ShowDialog()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
+    End Sub
+
+    Private intStartPosition As Integer ' Starting Position  of next page
+    ''' <summary>
+    ''' Runs once per page. intStartPosition carries the offset from one page to the next.
+    ''' </summary>
+    Private Sub pdPrindDocument_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles pdPrindDocument.PrintPage
+        Dim rtfStringFormat As StringFormat
+        Dim drawFont As New Font("Verdana", 14)
+        Dim iCharsFitted, iNumberOfLines, iLinesFilled, iMarginLeft, iMarginTop, iLineHeight, iChars As Integer
+        Dim rtfBox As RectangleF
+        Dim iTemp As Integer
+
+        ' Get Paper Settings
+        With pdPrindDocument.DefaultPageSettings
+
+            ' Find print area
+            iLineHeight = .PaperSize.Height - .Margins.Top - .Margins.Bottom
+            ' Page sizes and margins are in hundredths of an inch. Example: 850 wide with 100
+            ' margins each side gives 650.
+            iChars = .PaperSize.Width - .Margins.Left - .Margins.Right
+            iMarginLeft = .Margins.Left
+            iMarginTop = .Margins.Top
+        End With
+
+        ' If page is set as landscape, transpose the page height and width
+        If pdPrindDocument.DefaultPageSettings.Landscape = True Then
+            iTemp = iLineHeight
+            iLineHeight = iChars
+            iChars = iTemp
+        End If
+
+        ' Calculate how many lines can fit on the page
+        iNumberOfLines = CInt(iLineHeight / drawFont.Height)
+
+        rtfBox = New RectangleF(iMarginLeft, iMarginTop, iChars, iLineHeight)
+
+        ' Calculate how many characters can fit on a page using MeasureString method of graphics
+        rtfStringFormat = New StringFormat(StringFormatFlags.LineLimit) ' Limit Output to nearest line not word
+        ' Mid is 1-based, hence the +1. LineLimit counts only whole lines that fit, so
+        ' iCharsFitted matches what DrawString shows.
+        e.Graphics.MeasureString(Mid(txtTextbox.Text, intStartPosition + 1), drawFont, _
+                                 New SizeF(iChars, iLineHeight), rtfStringFormat, _
+                                 iCharsFitted, iLinesFilled)
+
+        ' Print text 
+        e.Graphics.DrawString(Mid(txtTextbox.Text, intStartPosition + 1), drawFont, Brushes.Black, _
+                              rtfBox, rtfStringFormat)
+
+        ' Increment Start Position
+        intStartPosition = intStartPosition + iCharsFitted
+
+        ' Check to see if more pages to print
+        If intStartPosition < txtTextbox.Text.Length Then
+            ' Print another page
+            e.HasMorePages = True
+        Else
+            ' Stop Printing
+            e.HasMorePages = False
+            ' Reset so the next print or preview starts from the first character.
+            intStartPosition = 0
+        End If
+    End Sub
+
+    Private Sub mnuSaveAs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSaveAs.Click
+        dlgSaveDialog.Title = "Save As ..."
+        dlgSaveDialog.Filter = "rtf files (.rtf)|.rtf|All Files (*.*)|"
+        If dlgSaveDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
+            ' SaveFile with only a path writes RTF.
+            txtTextbox.SaveFile(dlgSaveDialog.FileName)
+        End If
+    End Sub
+
+    Private Sub mnuAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAbout.Click
+        Dim myfrmAbout As New frmAbout
+        myfrmAbout.ShowDialog()
+    End Sub
+
+    Private Sub txtTextbox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTextbox.TextChanged
+        ' Any edit marks the caller's text as changed. OK and the close prompt both check this
+        ' flag.
+        myNavPad.TextChanged = True
+    End Sub
+
+    Private Sub UndoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UndoToolStripMenuItem.Click
+        txtTextbox.Undo()
+    End Sub
+
+    Private Sub CutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripMenuItem.Click
+        txtTextbox.Cut()
+    End Sub
+
+    Private Sub CopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click
+        txtTextbox.Copy()
+    End Sub
+
+    Private Sub PasteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteToolStripMenuItem.Click
+        txtTextbox.Paste()
+    End Sub
+
+    Private Sub DeleteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteToolStripMenuItem.Click
+        ' Clearing SelectedRtf removes the selection and leaves the clipboard alone.
+        txtTextbox.SelectedRtf = String.Empty
+    End Sub
+
+    Private Sub SelectAllToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectAllToolStripMenuItem.Click
+        txtTextbox.SelectAll()
+    End Sub
+
+    Private Sub ContextMenuStrip1_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
+        UndoToolStripMenuItem.Enabled = txtTextbox.CanUndo
+        ' Cut, Paste and Delete need an enabled, editable box. Copy needs only a selection, so it
+        ' still works in a read-only pane.
+        CutToolStripMenuItem.Enabled = (txtTextbox.Enabled AndAlso _
+                                Not txtTextbox.ReadOnly AndAlso _
+                                (txtTextbox.SelectedText.Length > 0))
+        CopyToolStripMenuItem.Enabled = (txtTextbox.SelectedText.Length > 0)
+
+        PasteToolStripMenuItem.Enabled = (txtTextbox.Enabled AndAlso _
+                                    Not txtTextbox.ReadOnly AndAlso _
+                                    Clipboard.ContainsText())
+        DeleteToolStripMenuItem.Enabled = (txtTextbox.Enabled AndAlso _
+                                    Not txtTextbox.ReadOnly AndAlso _
+                                    (txtTextbox.SelectedText.Length > 0))
+
+        SelectAllToolStripMenuItem.Enabled = (txtTextbox.TextLength > 0)
+    End Sub
+End Class
