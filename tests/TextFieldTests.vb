@@ -1,0 +1,25 @@
+Public Class TextFieldTests
+
+    Private Shared Function Pieces(ByVal text As String, ByVal length As Integer) As String
+        Dim pad As New GalleVik.GalleVik
+        Dim piece As String = ""
+        Dim seperator As Integer
+        Dim result As String = ""
+        pad.Text = text
+        pad.TextFieldLength = length
+        Do While Not pad.EOS
+            pad.GetNextTextField(piece, seperator)
+            result &= "[" & piece & "]" & seperator
+        Loop
+        Return result
+    End Function
+
+    <Fact>
+    Public Sub CutsAtSpaceLineFeedAndFieldLength()
+        ' The example of GetNextTextField's summary.
+        Assert.Equal("[ab]1[cd]1[ef]0", Pieces("ab cd ef", 4))
+        Assert.Equal("[ab]2[cd ef]0", Pieces("ab" & vbLf & "cd ef", 8))
+        Assert.Equal("[abcd]0[efgh]0[ij]0", Pieces("abcdefghij", 4))
+    End Sub
+
+End Class
