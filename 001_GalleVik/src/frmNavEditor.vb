@@ -28,6 +28,8 @@ Public Class frmNavEditor
         txtTextbox.Font = myNavPad.Font
         txtTextbox.ReadOnly = myNavPad.ReadonlyPane
         Me.Menu = mnuMain
+        ' Only the user's edits count: putting the starting text in the box raises TextChanged too.
+        myNavPad.TextChanged = False
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
@@ -43,12 +45,10 @@ Public Class frmNavEditor
         Me.Close()
     End Sub
 
-    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-        Me.Close()
-    End Sub
-
     Private Sub frmNavEditor_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        If myNavPad.TextChanged Then
+        ' OK keeps the edits, so only the other closes warn. The OK button's DialogResult can
+        ' start the close before btnOK_Click runs.
+        If myNavPad.TextChanged AndAlso Me.DialogResult <> Windows.Forms.DialogResult.OK Then
             ' Ask user if they want to save changes
             Dim rc As DialogResult = MessageBox.Show(myNavPad.ChangedWarningText, _
             myNavPad.ChangedWarningTitleText, _
