@@ -10,17 +10,12 @@ Public Class NorteRioTests
                    Dim captions As String = ""
                    Dim edited As String = ""
                    Debug.Listeners.Add(listener)
-                   Using host As New NorteRio.Test
-                       host.Show()
-                       WhenShown("You can set the form title", Sub(f)
-                                                                   Dim editor As GalleVik.frmNavEditor = CType(f, GalleVik.frmNavEditor)
-                                                                   captions = editor.btnOK.Text & "|" & editor.btnCancel.Text
-                                                                   editor.txtTextbox.AppendText("Edited.")
-                                                                   edited = editor.txtTextbox.Text
-                                                                   editor.btnOK.PerformClick()
-                                                               End Sub)
-                       host.btnStartTest.PerformClick()
-                   End Using
+                   StartTest(False, Sub(editor)
+                                        captions = editor.btnOK.Text & "|" & editor.btnCancel.Text
+                                        editor.txtTextbox.AppendText("Edited.")
+                                        edited = editor.txtTextbox.Text
+                                        editor.btnOK.PerformClick()
+                                    End Sub)
                    Debug.Listeners.Remove(listener)
                    Assert.Equal("Custom OK Button text|Custom Cancel Button text", captions)
 

@@ -46,6 +46,33 @@ Friend Module Ui
     End Sub
 
     ''' <summary>
+    ''' Shows GalleVik's editor on text, titled "Editor" with the warning titled "Changed", and runs
+    ''' drive on it while it shows.
+    ''' </summary>
+    Public Function ShowEditor(ByVal text As String, ByVal drive As Action(Of GalleVik.frmNavEditor)) As GalleVik.GalleVik
+        Dim pad As New GalleVik.GalleVik
+        pad.Text = text
+        pad.FormTitle = "Editor"
+        pad.ChangedWarningTitleText = "Changed"
+        WhenShown(pad.FormTitle, Sub(f) drive(CType(f, GalleVik.frmNavEditor)))
+        pad.ShowDialog()
+        Return pad
+    End Function
+
+    ''' <summary>
+    ''' Clicks NorteRio's "Start Test !", with its ReadOnly box set as given, and runs drive on the
+    ''' editor while it shows.
+    ''' </summary>
+    Public Sub StartTest(ByVal readOnlyPane As Boolean, ByVal drive As Action(Of GalleVik.frmNavEditor))
+        Using host As New NorteRio.Test
+            host.Show()
+            host.chkReadOnly.Checked = readOnlyPane
+            WhenShown("You can set the form title", Sub(f) drive(CType(f, GalleVik.frmNavEditor)))
+            host.btnStartTest.PerformClick()
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Once a message box titled title shows, clicks its button with that text.
     ''' </summary>
     Public Sub Answer(ByVal title As String, ByVal button As String)

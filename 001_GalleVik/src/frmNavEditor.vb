@@ -103,7 +103,9 @@ Public Class frmNavEditor
             ' Clamp the start to the text length, because Find throws when the start is past the
             ' end. Example: from 120 in a 100-character text becomes 100.
             Dim intFrom As Integer = Math.Min(CInt(pintFrom), Len(txtTextbox.Text))
-            txtTextbox.Find(strSearchString, intFrom, Len(txtTextbox.Text), intOptions)
+            Dim intFound As Integer = txtTextbox.Find(strSearchString, intFrom, Len(txtTextbox.Text), intOptions)
+            ' Select the match: under Mono, Find returns its index but leaves the selection as it was.
+            If intFound >= 0 Then txtTextbox.Select(intFound, Len(strSearchString))
         End If
     End Function
 
@@ -223,12 +225,14 @@ Public Class frmNavEditor
     End Sub
 
     Private Sub PasteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteToolStripMenuItem.Click
-        txtTextbox.Paste()
+        ' Paste as plain text: the RTF that Mono's RichTextBox copies adds a line feed at the end.
+        txtTextbox.Paste(DataFormats.GetFormat(DataFormats.Text))
     End Sub
 
     Private Sub DeleteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteToolStripMenuItem.Click
-        ' Clearing SelectedRtf removes the selection and leaves the clipboard alone.
-        txtTextbox.SelectedRtf = String.Empty
+        ' Clearing SelectedText removes the selection and leaves the clipboard alone. (Clearing
+        ' SelectedRtf under Mono leaves the caret one character before the deleted text.)
+        txtTextbox.SelectedText = String.Empty
     End Sub
 
     Private Sub SelectAllToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectAllToolStripMenuItem.Click
