@@ -116,6 +116,8 @@ Public Class frmNavEditor
     End Sub
 
     Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
+        ' Under Mono the controller of the last preview stays on the document: print to the printer.
+        pdPrindDocument.PrintController = New StandardPrintController
         If pdPrintDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
             pdPrindDocument.Print()
         End If
@@ -124,6 +126,9 @@ Public Class frmNavEditor
     Private Sub mnuPrintPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintPreview.Click
         ' Any exception from the preview is shown as a message and goes no further.
         Try
+            ' Under Mono the preview keeps the controller that the last print left on the document, and
+            ' prints to the printer with it; a plain one it replaces with its own.
+            pdPrindDocument.PrintController = New StandardPrintController
             ppPrintPreviewDialog.ShowDialog()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -160,17 +165,25 @@ Public Class frmNavEditor
             iChars = iTemp
         End If
 
+        ' The page settings are in hundredths of an inch, but Mono draws a printer's page in points
+        ' (1/72 inch): there the print area is drawn in points, scaled to match. A preview needs no scale.
+        Dim sngScale As Single = 1
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not pdPrindDocument.PrintController.IsPreview Then
+            sngScale = 0.72F
+            e.Graphics.PageUnit = GraphicsUnit.Point
+        End If
+
         ' Calculate how many lines can fit on the page
         iNumberOfLines = CInt(iLineHeight / drawFont.Height)
 
-        rtfBox = New RectangleF(iMarginLeft, iMarginTop, iChars, iLineHeight)
+        rtfBox = New RectangleF(iMarginLeft * sngScale, iMarginTop * sngScale, iChars * sngScale, iLineHeight * sngScale)
 
         ' Calculate how many characters can fit on a page using MeasureString method of graphics
         rtfStringFormat = New StringFormat(StringFormatFlags.LineLimit) ' Limit Output to nearest line not word
         ' Mid is 1-based, hence the +1. LineLimit counts only whole lines that fit, so
         ' iCharsFitted matches what DrawString shows.
         e.Graphics.MeasureString(Mid(txtTextbox.Text, intStartPosition + 1), drawFont, _
-                                 New SizeF(iChars, iLineHeight), rtfStringFormat, _
+                                 rtfBox.Size, rtfStringFormat, _
                                  iCharsFitted, iLinesFilled)
 
         ' Print text 
