@@ -13,12 +13,13 @@ Public Class PrintTests
     ''' Runs File > Print, OK in the print dialog, and returns the pages printed, as pdftotext reads them.
     ''' </summary>
     Private Shared Function PrintedPages(ByVal editor As GalleVik.frmNavEditor) As String()
-        Dim before As String() = If(IO.Directory.Exists(Folder), IO.Directory.GetFiles(Folder, "*.pdf"), New String() {})
+        IO.Directory.CreateDirectory(Folder)
+        Dim before As String() = IO.Directory.GetFiles(Folder, "*.pdf")
         WhenShown("Print", Sub(f) f.AcceptButton.PerformClick())
         editor.mnuPrint.PerformClick()
         For attempt As Integer = 1 To 120
             Thread.Sleep(500)
-            Dim pdf As String = If(IO.Directory.Exists(Folder), IO.Directory.GetFiles(Folder, "*.pdf").Except(before).FirstOrDefault(), Nothing)
+            Dim pdf As String = IO.Directory.GetFiles(Folder, "*.pdf").Except(before).FirstOrDefault()
             If pdf IsNot Nothing Then
                 Dim reader As Process = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
                 Dim text As String = reader.StandardOutput.ReadToEnd()
