@@ -20,6 +20,16 @@ Public Class TextFieldTests
         Assert.Equal("[ab]1[cd]1[ef]0", Pieces("ab cd ef", 4))
         Assert.Equal("[ab]2[cd ef]0", Pieces("ab" & vbLf & "cd ef", 8))
         Assert.Equal("[abcd]0[efgh]0[ij]0", Pieces("abcdefghij", 4))
+
+        ' After ResetTextPointer the text is read again from its first character.
+        Dim pad As New GalleVik.GalleVik
+        Dim piece As String = ""
+        pad.Text = "ab cd"
+        pad.TextFieldLength = 4
+        pad.GetNextTextField(piece, 0)
+        pad.ResetTextPointer()
+        pad.GetNextTextField(piece, 0)
+        Assert.Equal("ab", piece)
     End Sub
 
 End Class

@@ -236,6 +236,7 @@ Public Class GalleVik
         Else
             mDialogResult = False
         End If
+        frmNavEditor.Dispose()
         frmNavEditor = Nothing
     End Sub
 
@@ -249,6 +250,8 @@ Public Class GalleVik
 
     Public Sub ResetTextPointer()
         mTextPointer = 0
+        ' Nothing is skipped at the start: the separator of the last field read no longer applies.
+        mPrevSeperator = 0
     End Sub
 
     ''' <summary>

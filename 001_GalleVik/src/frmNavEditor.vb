@@ -189,6 +189,8 @@ Public Class frmNavEditor
         ' Print text 
         e.Graphics.DrawString(Mid(txtTextbox.Text, intStartPosition + 1), drawFont, Brushes.Black, _
                               rtfBox, rtfStringFormat)
+        drawFont.Dispose()
+        rtfStringFormat.Dispose()
 
         ' Increment Start Position
         intStartPosition = intStartPosition + iCharsFitted
@@ -207,7 +209,7 @@ Public Class frmNavEditor
 
     Private Sub mnuSaveAs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSaveAs.Click
         dlgSaveDialog.Title = "Save As ..."
-        dlgSaveDialog.Filter = "rtf files (.rtf)|.rtf|All Files (*.*)|"
+        dlgSaveDialog.Filter = "rtf files (.rtf)|*.rtf|All Files (*.*)|*.*"
         If dlgSaveDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' SaveFile with only a path writes RTF.
             txtTextbox.SaveFile(dlgSaveDialog.FileName)
