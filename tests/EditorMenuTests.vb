@@ -17,7 +17,7 @@ Public Class EditorMenuTests
                                                                               End Sub)
                                                             editor.mnuFind.PerformClick()
                                                             seen.Add(selection())
-                                                            editor.MenuItem1.PerformClick()
+                                                            editor.mnuFindNext.PerformClick()
                                                             seen.Add(selection())
                                                             ' Find opens with the last settings; an empty string leaves the selection.
                                                             WhenShown("Find", Sub(f)

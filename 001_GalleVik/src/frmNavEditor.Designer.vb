@@ -34,7 +34,7 @@ Partial Class frmNavEditor
     Friend WithEvents mnuFind As System.Windows.Forms.MenuItem
     Friend WithEvents mnuAbout As System.Windows.Forms.MenuItem
     Friend WithEvents mnuSaveAs As System.Windows.Forms.MenuItem
-    Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuFindNext As System.Windows.Forms.MenuItem
     Friend WithEvents pdPrintDialog As System.Windows.Forms.PrintDialog
     Friend WithEvents pdPrindDocument As System.Drawing.Printing.PrintDocument
     Friend WithEvents ppPrintPreviewDialog As System.Windows.Forms.PrintPreviewDialog
@@ -66,7 +66,7 @@ Partial Class frmNavEditor
         Me.mnuPrintPreview = New System.Windows.Forms.MenuItem
         Me.mnuEdit = New System.Windows.Forms.MenuItem
         Me.mnuFind = New System.Windows.Forms.MenuItem
-        Me.MenuItem1 = New System.Windows.Forms.MenuItem
+        Me.mnuFindNext = New System.Windows.Forms.MenuItem
         Me.mnuHelp = New System.Windows.Forms.MenuItem
         Me.mnuAbout = New System.Windows.Forms.MenuItem
         Me.pdPrintDialog = New System.Windows.Forms.PrintDialog
@@ -190,7 +190,7 @@ Partial Class frmNavEditor
         'mnuEdit
         '
         Me.mnuEdit.Index = 1
-        Me.mnuEdit.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuFind, Me.MenuItem1})
+        Me.mnuEdit.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuFind, Me.mnuFindNext})
         Me.mnuEdit.Text = "&Edit"
         '
         'mnuFind
@@ -199,11 +199,11 @@ Partial Class frmNavEditor
         Me.mnuFind.Shortcut = System.Windows.Forms.Shortcut.CtrlF
         Me.mnuFind.Text = "&Find"
         '
-        'MenuItem1
+        'mnuFindNext
         '
-        Me.MenuItem1.Index = 1
-        Me.MenuItem1.Shortcut = System.Windows.Forms.Shortcut.F3
-        Me.MenuItem1.Text = "Find &Next"
+        Me.mnuFindNext.Index = 1
+        Me.mnuFindNext.Shortcut = System.Windows.Forms.Shortcut.F3
+        Me.mnuFindNext.Text = "Find &Next"
         '
         'mnuHelp
         '

@@ -109,7 +109,7 @@ Public Class frmNavEditor
         End If
     End Function
 
-    Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
+    Private Sub mnuFindNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFindNext.Click
         ' Start one past the caret so a repeated Find Next moves beyond the match already
         ' selected.
         FindNext(txtTextbox.SelectionStart + 1)
