@@ -37,7 +37,7 @@ Public Class PrintTests
         Dim runs As New List(Of String())
         Dim previewPages As Integer
         Ui.Run(Sub() ShowEditor(text, Sub(editor)
-                                          AddHandler editor.pdPrindDocument.PrintPage, Sub(s, e) If editor.pdPrindDocument.PrintController.IsPreview Then previewPages += 1
+                                          AddHandler editor.pdPrintDocument.PrintPage, Sub(s, e) If editor.pdPrintDocument.PrintController.IsPreview Then previewPages += 1
                                           runs.Add(PrintedPages(editor))
                                           ' The preview draws its pages when it paints.
                                           WhenShown(editor.ppPrintPreviewDialog.Text, Sub(preview)

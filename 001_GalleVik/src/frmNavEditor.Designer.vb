@@ -36,7 +36,7 @@ Partial Class frmNavEditor
     Friend WithEvents mnuSaveAs As System.Windows.Forms.MenuItem
     Friend WithEvents mnuFindNext As System.Windows.Forms.MenuItem
     Friend WithEvents pdPrintDialog As System.Windows.Forms.PrintDialog
-    Friend WithEvents pdPrindDocument As System.Drawing.Printing.PrintDocument
+    Friend WithEvents pdPrintDocument As System.Drawing.Printing.PrintDocument
     Friend WithEvents ppPrintPreviewDialog As System.Windows.Forms.PrintPreviewDialog
     Friend WithEvents mnuPrintPreview As System.Windows.Forms.MenuItem
     Friend WithEvents dlgSaveDialog As System.Windows.Forms.SaveFileDialog
@@ -70,7 +70,7 @@ Partial Class frmNavEditor
         Me.mnuHelp = New System.Windows.Forms.MenuItem
         Me.mnuAbout = New System.Windows.Forms.MenuItem
         Me.pdPrintDialog = New System.Windows.Forms.PrintDialog
-        Me.pdPrindDocument = New System.Drawing.Printing.PrintDocument
+        Me.pdPrintDocument = New System.Drawing.Printing.PrintDocument
         Me.ppPrintPreviewDialog = New System.Windows.Forms.PrintPreviewDialog
         Me.dlgSaveDialog = New System.Windows.Forms.SaveFileDialog
         Me.ContextMenuStrip1.SuspendLayout()
@@ -220,14 +220,14 @@ Partial Class frmNavEditor
         '
         Me.pdPrintDialog.AllowSelection = True
         Me.pdPrintDialog.AllowSomePages = True
-        Me.pdPrintDialog.Document = Me.pdPrindDocument
+        Me.pdPrintDialog.Document = Me.pdPrintDocument
         '
         'ppPrintPreviewDialog
         '
         Me.ppPrintPreviewDialog.AutoScrollMargin = New System.Drawing.Size(0, 0)
         Me.ppPrintPreviewDialog.AutoScrollMinSize = New System.Drawing.Size(0, 0)
         Me.ppPrintPreviewDialog.ClientSize = New System.Drawing.Size(400, 300)
-        Me.ppPrintPreviewDialog.Document = Me.pdPrindDocument
+        Me.ppPrintPreviewDialog.Document = Me.pdPrintDocument
         Me.ppPrintPreviewDialog.Enabled = True
         Me.ppPrintPreviewDialog.Icon = CType(resources.GetObject("ppPrintPreviewDialog.Icon"), System.Drawing.Icon)
         Me.ppPrintPreviewDialog.Name = "ppPrintPreviewDialog"

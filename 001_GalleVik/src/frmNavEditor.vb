@@ -117,9 +117,9 @@ Public Class frmNavEditor
 
     Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
         ' Under Mono the controller of the last preview stays on the document: print to the printer.
-        pdPrindDocument.PrintController = New StandardPrintController
+        pdPrintDocument.PrintController = New StandardPrintController
         If pdPrintDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            pdPrindDocument.Print()
+            pdPrintDocument.Print()
         End If
     End Sub
 
@@ -128,7 +128,7 @@ Public Class frmNavEditor
         Try
             ' Under Mono the preview keeps the controller that the last print left on the document, and
             ' prints to the printer with it; a plain one it replaces with its own.
-            pdPrindDocument.PrintController = New StandardPrintController
+            pdPrintDocument.PrintController = New StandardPrintController
             ppPrintPreviewDialog.ShowDialog()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -139,7 +139,7 @@ Public Class frmNavEditor
     ''' <summary>
     ''' Runs once per page. intStartPosition carries the offset from one page to the next.
     ''' </summary>
-    Private Sub pdPrindDocument_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles pdPrindDocument.PrintPage
+    Private Sub pdPrintDocument_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles pdPrintDocument.PrintPage
         Dim rtfStringFormat As StringFormat
         Dim drawFont As New Font("Verdana", 14)
         Dim iCharsFitted, iNumberOfLines, iLinesFilled, iMarginLeft, iMarginTop, iLineHeight, iChars As Integer
@@ -147,7 +147,7 @@ Public Class frmNavEditor
         Dim iTemp As Integer
 
         ' Get Paper Settings
-        With pdPrindDocument.DefaultPageSettings
+        With pdPrintDocument.DefaultPageSettings
 
             ' Find print area
             iLineHeight = .PaperSize.Height - .Margins.Top - .Margins.Bottom
@@ -159,7 +159,7 @@ Public Class frmNavEditor
         End With
 
         ' If page is set as landscape, transpose the page height and width
-        If pdPrindDocument.DefaultPageSettings.Landscape = True Then
+        If pdPrintDocument.DefaultPageSettings.Landscape = True Then
             iTemp = iLineHeight
             iLineHeight = iChars
             iChars = iTemp
@@ -168,7 +168,7 @@ Public Class frmNavEditor
         ' The page settings are in hundredths of an inch, but Mono draws a printer's page in points
         ' (1/72 inch): there the print area is drawn in points, scaled to match. A preview needs no scale.
         Dim sngScale As Single = 1
-        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not pdPrindDocument.PrintController.IsPreview Then
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not pdPrintDocument.PrintController.IsPreview Then
             sngScale = 0.72F
             e.Graphics.PageUnit = GraphicsUnit.Point
         End If
