@@ -87,22 +87,22 @@ Public Class frmNavEditor
     ''' Bit values match RichTextBoxFinds: 2 WholeWord, 4 MatchCase, 16 Reverse. They are summed
     ''' into one flag set, so WholeWord plus Reverse gives 18.
     ''' </summary>
-    Public Function FindNext(ByVal pintFrom As String) As Boolean
+    Public Function FindNext(ByVal pintFrom As Integer) As Boolean
         Dim intOptions As Integer = 0
         If blMatchWholeWord Then
-            intOptions += 2
+            intOptions += RichTextBoxFinds.WholeWord
         End If
         If blMatchCase Then
-            intOptions += 4
+            intOptions += RichTextBoxFinds.MatchCase
         End If
         If blReverse Then
-            intOptions += 16
+            intOptions += RichTextBoxFinds.Reverse
         End If
         ' An empty search string skips the search, and the selection stays as it is.
         If strSearchString <> "" Then
             ' Clamp the start to the text length, because Find throws when the start is past the
             ' end. Example: from 120 in a 100-character text becomes 100.
-            Dim intFrom As Integer = Math.Min(CInt(pintFrom), Len(txtTextbox.Text))
+            Dim intFrom As Integer = Math.Min(pintFrom, Len(txtTextbox.Text))
             Dim intFound As Integer = txtTextbox.Find(strSearchString, intFrom, Len(txtTextbox.Text), intOptions)
             ' Select the match: under Mono, Find returns its index but leaves the selection as it was.
             If intFound >= 0 Then txtTextbox.Select(intFound, Len(strSearchString))
