@@ -66,17 +66,17 @@ Public Class frmNavEditor
 
 
     Private Sub mnuFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFind.Click
-        Dim pitfrmSearch As New frmNavEditerSearch
-        pitfrmSearch.SearchString = strSearchString
-        pitfrmSearch.MatchWholeWord = blMatchWholeWord
-        pitfrmSearch.MatchCase = blMatchCase
-        pitfrmSearch.Reverse = blReverse
-        pitfrmSearch.ShowDialog()
-        If pitfrmSearch.DialogResult = Windows.Forms.DialogResult.OK Then
-            strSearchString = pitfrmSearch.SearchString
-            blMatchCase = pitfrmSearch.MatchCase
-            blMatchWholeWord = pitfrmSearch.MatchWholeWord
-            blReverse = pitfrmSearch.Reverse
+        Dim myfrmSearch As New frmNavEditerSearch
+        myfrmSearch.SearchString = strSearchString
+        myfrmSearch.MatchWholeWord = blMatchWholeWord
+        myfrmSearch.MatchCase = blMatchCase
+        myfrmSearch.Reverse = blReverse
+        myfrmSearch.ShowDialog()
+        If myfrmSearch.DialogResult = Windows.Forms.DialogResult.OK Then
+            strSearchString = myfrmSearch.SearchString
+            blMatchCase = myfrmSearch.MatchCase
+            blMatchWholeWord = myfrmSearch.MatchWholeWord
+            blReverse = myfrmSearch.Reverse
         End If
         ' This runs even when the dialog is cancelled, so it searches again with the settings kept
         ' from the last search.
@@ -142,7 +142,7 @@ Public Class frmNavEditor
     Private Sub pdPrintDocument_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles pdPrintDocument.PrintPage
         Dim rtfStringFormat As StringFormat
         Dim drawFont As New Font("Verdana", 14)
-        Dim iCharsFitted, iNumberOfLines, iLinesFilled, iMarginLeft, iMarginTop, iLineHeight, iChars As Integer
+        Dim iCharsFitted, iNumberOfLines, iLinesFilled, iMarginLeft, iMarginTop, iPrintHeight, iPrintWidth As Integer
         Dim rtfBox As RectangleF
         Dim iTemp As Integer
 
@@ -150,19 +150,19 @@ Public Class frmNavEditor
         With pdPrintDocument.DefaultPageSettings
 
             ' Find print area
-            iLineHeight = .PaperSize.Height - .Margins.Top - .Margins.Bottom
+            iPrintHeight = .PaperSize.Height - .Margins.Top - .Margins.Bottom
             ' Page sizes and margins are in hundredths of an inch. Example: 850 wide with 100
             ' margins each side gives 650.
-            iChars = .PaperSize.Width - .Margins.Left - .Margins.Right
+            iPrintWidth = .PaperSize.Width - .Margins.Left - .Margins.Right
             iMarginLeft = .Margins.Left
             iMarginTop = .Margins.Top
         End With
 
         ' If page is set as landscape, transpose the page height and width
         If pdPrintDocument.DefaultPageSettings.Landscape = True Then
-            iTemp = iLineHeight
-            iLineHeight = iChars
-            iChars = iTemp
+            iTemp = iPrintHeight
+            iPrintHeight = iPrintWidth
+            iPrintWidth = iTemp
         End If
 
         ' The page settings are in hundredths of an inch, but Mono draws a printer's page in points
@@ -174,9 +174,9 @@ Public Class frmNavEditor
         End If
 
         ' Calculate how many lines can fit on the page
-        iNumberOfLines = CInt(iLineHeight / drawFont.Height)
+        iNumberOfLines = CInt(iPrintHeight / drawFont.Height)
 
-        rtfBox = New RectangleF(iMarginLeft * sngScale, iMarginTop * sngScale, iChars * sngScale, iLineHeight * sngScale)
+        rtfBox = New RectangleF(iMarginLeft * sngScale, iMarginTop * sngScale, iPrintWidth * sngScale, iPrintHeight * sngScale)
 
         ' Calculate how many characters can fit on a page using MeasureString method of graphics
         rtfStringFormat = New StringFormat(StringFormatFlags.LineLimit) ' Limit Output to nearest line not word
